@@ -158,8 +158,8 @@ Public Class MRMain
     Public Sub Get_files_images()
         Try
             Dim files_image() As String
-            Dim sDirectory1 As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase)
-            sDirectory1 = sDirectory1 & "\images\"
+            Dim sDirectory1 As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
+            sDirectory1 = sDirectory1 & IO.Path.DirectorySeparatorChar & "images" & IO.Path.DirectorySeparatorChar
             LstImages.Items.Clear()
             files_image = System.IO.Directory.GetFiles(sDirectory1)
             For Each S As String In files_image
