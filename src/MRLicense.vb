@@ -54,7 +54,7 @@ Module MRLicense
     ''' <summary>Stores the unlock code only when it is the one for this device.</summary>
     Public Function Activate(ByVal code As String) As Boolean
         If code <> Unlock_Code(Device_Code()) Then Return False
-        Check_shareware()
+        Check_shareware() ' writes the state file if this is the first run
         IO.File.WriteAllLines(LicenseFile, {IO.File.ReadAllLines(LicenseFile)(0), code})
         Return True
     End Function
