@@ -310,22 +310,29 @@ Public Class MRMain
         If IO.File.Exists(file1) = False Then MsgBox("Problem reading the file!!!") : Exit Sub
         Dim sReader As New IO.StreamReader(file1)
         Dim i, j As Integer
-        Me.ImageGame.Text = sReader.ReadLine()
-        Call Set_Image(ImageGame.Text)
-        Lati = CInt(sReader.ReadLine)
-        ' StartGame resets Moves, Grid and Pile, so they must be read in after this call.
-        StartGame(Lati)
-        Moves = CInt(sReader.ReadLine)
-        For i = 0 To Lati - 1
-            For j = 0 To Lati - 1
-                Grid(j, i) = CInt(sReader.ReadLine)
+        Try
+            Me.ImageGame.Text = sReader.ReadLine()
+            Call Set_Image(ImageGame.Text)
+            Lati = CInt(sReader.ReadLine)
+            ' StartGame resets Moves, Grid and Pile, so they must be read in after this call.
+            StartGame(Lati)
+            Moves = CInt(sReader.ReadLine)
+            For i = 0 To Lati - 1
+                For j = 0 To Lati - 1
+                    Grid(j, i) = CInt(sReader.ReadLine)
+                Next
             Next
-        Next
-        Pile.Clear()
-        While sReader.EndOfStream = False
-            Pile.Add(CStr(sReader.ReadLine))
-        End While
-        sReader.Close()
+            Pile.Clear()
+            While sReader.EndOfStream = False
+                Pile.Add(CStr(sReader.ReadLine))
+            End While
+        Catch ex As Exception
+            ' A line that can't be read ends the load, and the half-read game takes no clicks.
+            MsgBox("Problem reading the file!!!")
+            gameStart = False
+        Finally
+            sReader.Close()
+        End Try
     End Sub
     Public Sub MRPP_SAVEFILE(ByVal file1 As String)
         ' Any existing file is deleted first so the new game does not mix with old lines.

@@ -94,7 +94,7 @@ Public Class GameTests
     End Sub
 
     <Fact>
-    Sub ASavedGameLoadsBackAndAMissingFileIsRefused()
+    Sub ASavedGameLoadsBackAndAMissingOrBrokenFileIsRefused()
         Assert.Empty(Closing(Sub() f.Set_Image(IO.Path.Combine(images, "Image001.jpg"))))
         f.Mnu4x4.PerformClick()
         ClickCell(f, 2, 1)
@@ -108,6 +108,12 @@ Public Class GameTests
             Next
             Dim pile As ArrayList = Field(g, "Pile")
             Assert.Equal(CType(Field(f, "Pile"), ArrayList).Cast(Of Integer), pile.Cast(Of Object).Select(Function(o) CInt(o)))
+        End Using
+        IO.File.WriteAllLines(file, {f.ImageGame.Text, "4", "x"})
+        Using h As New MRMain
+            Assert.Single(Closing(Sub() h.MRPP_loadFILE(file)))
+            ClickCell(h, 0, 0)
+            Assert.Equal(0, Field(h, "Moves"))
         End Using
         IO.File.Delete(file)
         Using h As New MRMain
