@@ -49,8 +49,8 @@ Public Class MRMain
                 If Grid(ni, j) <> -1 Then
                     g.DrawImage(PSelected.Image, New Rectangle(5 + ni * Wp, 5 + j * Hp, Wp, Hp), GetRect(Grid(ni, j)), GraphicsUnit.Pixel)
                 Else
-                    g.DrawRectangle(New Pen(Color.Black), 5 + ni * Wp, 5 + j * Hp, Wp, Hp)
-                    g.DrawRectangle(New Pen(Color.Black), 7 + ni * Wp, 7 + j * Hp, Wp - 4, Hp - 4)
+                    g.DrawRectangle(Pens.Black, 5 + ni * Wp, 5 + j * Hp, Wp, Hp)
+                    g.DrawRectangle(Pens.Black, 7 + ni * Wp, 7 + j * Hp, Wp - 4, Hp - 4)
                 End If
                 i += 1
             Next
@@ -66,15 +66,17 @@ Public Class MRMain
             ' bmpBack.
             If i = Pile.Count - 1 Then
                 g.DrawImage(PSelected.Image, New Rectangle(10 + Wp * Lati, pOldY, Wp, Hp), GetRect(Pile.Item(i)), GraphicsUnit.Pixel)
-                g.DrawRectangle(New Pen(Color.DarkRed), 10 + Wp * Lati, CSng(pOldY), Wp, Hp)
-                g.DrawRectangle(New Pen(Color.Red), 11 + Wp * Lati, CSng(pOldY + 1), Wp - 2, Hp - 2)
-                g.DrawRectangle(New Pen(Color.DarkRed), 12 + Wp * Lati, CSng(pOldY + 2), Wp - 4, Hp - 4)
+                g.DrawRectangle(Pens.DarkRed, 10 + Wp * Lati, CSng(pOldY), Wp, Hp)
+                g.DrawRectangle(Pens.Red, 11 + Wp * Lati, CSng(pOldY + 1), Wp - 2, Hp - 2)
+                g.DrawRectangle(Pens.DarkRed, 12 + Wp * Lati, CSng(pOldY + 2), Wp - 4, Hp - 4)
             Else
                 g.DrawImage(bmpBack, New Rectangle(10 + Wp * Lati, pOldY, Wp, Hp), New Rectangle(0, 0, bmpBack.Width, bmpBack.Height), GraphicsUnit.Pixel)
             End If
             pOldY = pOldY + dist
         Next
-        g.DrawString("Moves:" & CStr(Moves), New Font("Tahoma", 8, FontStyle.Regular), New SolidBrush(Color.Black), 5, Me.p_Game.Image.Height - 25)
+        Dim fnt As New Font("Tahoma", 8, FontStyle.Regular)
+        g.DrawString("Moves:" & CStr(Moves), fnt, Brushes.Black, 5, Me.p_Game.Image.Height - 25)
+        fnt.Dispose() : g.Dispose()
         ' Drawing into the Image does not repaint the control by itself, so it is invalidated
         ' here.
         p_Game.Invalidate()
@@ -188,20 +190,21 @@ Public Class MRMain
     ''' agree. The loaded bitmap is disposed once it has been copied, so the file is not held open.
     ''' </summary>
     Public Sub Set_Image(ByVal file1 As String)
+        Dim tmpB As Bitmap = Nothing
         Try
-            Dim tmpB As Bitmap
             Dim original As New Bitmap(180, 240)
             tmpB = New Bitmap(file1)
             Dim g1 As Graphics = Graphics.FromImage(original)
             g1.Clear(Color.White)
             g1.DrawImage(tmpB, New Rectangle(0, 0, 180, 240), New Rectangle(0, 0, tmpB.Width, tmpB.Height), GraphicsUnit.Pixel)
             Me.PSelected.Image = CType(original.Clone, Image)
-            tmpB.Dispose() : original.Dispose()
+            g1.Dispose() : tmpB.Dispose() : original.Dispose()
             Me.ImageGame.Text = file1
             ' PaintGame runs only after StartGame, because StartGame is what gives p_Game a bitmap
             ' of the board's size to draw on.
             If gameStart = True Then PaintGame()
         Catch ex As Exception
+            If tmpB IsNot Nothing Then tmpB.Dispose()
             MsgBox("Problems load image!!!", MsgBoxStyle.Critical, "CALVINEX Pile Puzzle")
         End Try
     End Sub
@@ -214,8 +217,8 @@ Public Class MRMain
     End Sub
 
     Public Function CheckRectangle(ByVal x1 As Integer, ByVal y1 As Integer, ByVal w1 As Integer, ByVal h1 As Integer, ByVal xm As Integer, ByVal ym As Integer) As Boolean
-        If xm >= x1 And xm <= x1 + w1 _
-        AndAlso ym >= y1 And ym <= y1 + h1 Then Return True
+        If xm >= x1 And xm < x1 + w1 _
+        AndAlso ym >= y1 And ym < y1 + h1 Then Return True
         Return False
     End Function
     Private Sub p_Game_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles p_Game.MouseDown
