@@ -112,12 +112,12 @@ Public Class MRMain
         ' Each cell starts empty (-1), and the pile starts with every tile index from 0 to Lati² -
         ' 1 before it is shuffled.
         Pile.Clear()
-        Dim ipvp As Integer = 0
+        Dim iTile As Integer = 0
         For i = 0 To Lati - 1
             For ni = 0 To Lati - 1
                 Grid(ni, i) = -1
-                Pile.Add(ipvp)
-                ipvp += 1
+                Pile.Add(iTile)
+                iTile += 1
             Next
         Next
         Randomize()
