@@ -43,7 +43,6 @@ Public Class MRMain
         Dim g As Graphics = Graphics.FromImage(p_Game.Image)
         g.Clear(Color.White)
         Dim i, j, ni As Integer
-        i = 0
         For j = 0 To Lati - 1
             For ni = 0 To Lati - 1
                 If Grid(ni, j) <> -1 Then
@@ -52,7 +51,6 @@ Public Class MRMain
                     g.DrawRectangle(Pens.Black, 5 + ni * Wp, 5 + j * Hp, Wp, Hp)
                     g.DrawRectangle(Pens.Black, 7 + ni * Wp, 7 + j * Hp, Wp - 4, Hp - 4)
                 End If
-                i += 1
             Next
         Next
 
@@ -75,7 +73,7 @@ Public Class MRMain
             pOldY = pOldY + dist
         Next
         Dim fnt As New Font("Tahoma", 8, FontStyle.Regular)
-        g.DrawString("Moves:" & CStr(Moves), fnt, Brushes.Black, 5, Me.p_Game.Image.Height - 25)
+        g.DrawString("Moves:" & Moves, fnt, Brushes.Black, 5, Me.p_Game.Image.Height - 25)
         fnt.Dispose() : g.Dispose()
         ' Drawing into the Image does not repaint the control by itself, so it is invalidated
         ' here.
@@ -90,11 +88,10 @@ Public Class MRMain
     Public Function GetRect(ByVal n1 As Integer) As Rectangle
         Dim iWidth As Integer = CInt(PSelected.Image.Width / Lati)
         Dim iHeight As Integer = CInt(PSelected.Image.Height / Lati)
-        Dim x As Integer = Int(n1 Mod Lati)
-        Dim y As Integer = CInt(Int(n1 / Lati))
+        Dim x As Integer = n1 Mod Lati
+        Dim y As Integer = n1 \ Lati
 
-        Dim x1 As New Rectangle(x * iWidth, y * iHeight, iWidth, iHeight)
-        Return x1
+        Return New Rectangle(x * iWidth, y * iHeight, iWidth, iHeight)
     End Function
 
     Public Sub StartGame(ByVal latos As Integer)
@@ -123,8 +120,8 @@ Public Class MRMain
         Randomize()
         ' The tiles are shuffled with Count * 20 + 1 random pair swaps.
         For i = 0 To Pile.Count * 20
-            r1 = CInt(CSng(Rnd() * (Pile.Count - 1)))
-            r2 = CInt(CSng(Rnd() * (Pile.Count - 1)))
+            r1 = CInt(Rnd() * (Pile.Count - 1))
+            r2 = CInt(Rnd() * (Pile.Count - 1))
             p3 = Pile.Item(r1)
             Pile(r1) = Pile(r2)
             Pile(r2) = p3
@@ -168,9 +165,7 @@ Public Class MRMain
                 ' Any file whose name contains ".jpg" in any letter case is listed. The Tag keeps
                 ' the full path.
                 If InStr(S.ToLower, ".jpg") <> 0 Then
-                    Dim st As String = S
-                    st = st.Remove(0, sDirectory1.Length)
-                    Dim x As New ListViewItem(st)
+                    Dim x As New ListViewItem(S.Remove(0, sDirectory1.Length))
                     x.Tag = S
                     LstImages.Items.Add(x)
                 End If
@@ -225,11 +220,9 @@ Public Class MRMain
         ' Clicks are ignored until a game has started and after it has been won.
         If gameStart = False Then Exit Sub
         Dim x, y As Integer
-        Dim mX, mY As Integer
-        mX = e.X : mY = e.Y
         For y = 0 To Lati - 1
             For x = 0 To Lati - 1
-                If CheckRectangle(5 + x * Wp, 5 + y * Hp, Wp, Hp, mX, mY) = True Then
+                If CheckRectangle(5 + x * Wp, 5 + y * Hp, Wp, Hp, e.X, e.Y) = True Then
                     If Grid(x, y) = -1 Then
                         ' An empty cell takes the top tile of the pile, which is the last item in
                         ' Pile.
@@ -327,7 +320,7 @@ Public Class MRMain
             Next
             Pile.Clear()
             While sReader.EndOfStream = False
-                Pile.Add(CStr(sReader.ReadLine))
+                Pile.Add(sReader.ReadLine)
             End While
         Catch ex As Exception
             ' A line that can't be read ends the load, and the half-read game takes no clicks.
